@@ -117,8 +117,6 @@ End Module
 Public Class DongleAccess
     Public Function LogIn(ByVal Value As String) As String
         Dim Result As Object
-        Dim Sign As Boolean
-        Sign = False
         Result = cl_login(Value)
         LogIn = DongleResult(Result)
     End Function
