@@ -116,8 +116,6 @@ End Module
 
 Public Class DongleAccess
     Public Function LogIn(ByVal Value As String) As String
-        Dim Result As Object
-        Result = cl_login(Value)
-        LogIn = DongleResult(Result)
+        LogIn = DongleResult(cl_login(Value))
     End Function
 End Class
